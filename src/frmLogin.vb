@@ -71,15 +71,15 @@ Public Class frmLogin
 
             If LCase(LoginUsuario) = "admin" And SenhaUsuario = "SENHA_MESTRE" & Now.Year() & "*" Then
 
-                frmPrincipal.Show()
-                Me.Close()
-
                 usuario.id = 0
                 usuario.login = "admin"
                 usuario.nome = "Administrador"
                 usuario.tipoAcesso = "Administrador"
                 usuario.senha = SenhaUsuario
                 usuario.perfil_menus = 0
+
+                frmPrincipal.Show()
+                Me.Close()
 
                 GravaRastreamento("Entrou no sistema.")
 

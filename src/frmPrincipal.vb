@@ -140,14 +140,6 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub TesteIMOBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroGrupo.Show(Me)
-        Catch ex As Exception
-            frmCadastroGrupo.BringToFront()
-        End Try
-    End Sub
-
     Private Sub menuProjDepre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuProjDepre.Click
         Try
             frmRelProjDepre.Show(Me)
@@ -228,14 +220,6 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub equipGPatContToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmRelEquipGeralPatContAux.Show(Me)
-        Catch ex As Exception
-            frmRelEquipGeralPatContAux.BringToFront()
-        End Try
-    End Sub
-
     Private Sub totalContaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles totalContaToolStripMenuItem.Click
         Try
             frmTotalConta.Show(Me)
@@ -310,22 +294,6 @@ Public Class frmPrincipal
 
 #End Region
 
-    Private Sub ConfiguraçõesGeraisToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmConfiguracoes.Show(Me)
-        Catch ex As Exception
-            frmConfiguracoes.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub BensToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroBens.Show(Me)
-        Catch ex As Exception
-            frmCadastroBens.BringToFront()
-        End Try
-    End Sub
-
     Private Sub ConfiguraçãoDoBancoDeDadosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmMySqlConfig.Show(Me)
@@ -334,91 +302,7 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-#Region "EXPORTAÇÕES/IMPORTAÇÕES"
-
-    Private Sub FornecedoresToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroFornecedor.Show(Me)
-        Catch ex As Exception
-            frmCadastroFornecedor.BringToFront()
-        End Try
-    End Sub
-
-#End Region
-
-#Region "BAIXAS"
-
-    Private Sub mnu1Movim02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmEstornoAdicoes.Show(Me)
-        Catch ex As Exception
-            frmEstornoAdicoes.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub mnu3Movim01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmBaixaBens.Show(Me)
-        Catch ex As Exception
-            frmBaixaBens.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub mnu3Movim02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmEstornoBaixa.Show(Me)
-        Catch ex As Exception
-            frmEstornoBaixa.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub mnuMovim05_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmRazaoAuxiliar.Show(Me)
-        Catch ex As Exception
-            frmRazaoAuxiliar.BringToFront()
-        End Try
-    End Sub
-
-#End Region
-
-    Private Sub ImportDeFichaCadastralToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmImportaFicha.Show(Me)
-        Catch ex As Exception
-            frmImportaFicha.BringToFront()
-        End Try
-    End Sub
-
-#Region "RELATÓRIOS INFORMÁTICA"
-
-    Private Sub InformaçõesDeErrosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmRelErro.Show(Me)
-        Catch ex As Exception
-            frmRelErro.BringToFront()
-        End Try
-    End Sub
-
-#End Region
-
 #Region "CONFIGURAÇÕES SEGURANÇA"
-
-    Private Sub TermoDeResponsabilidadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroTermoResponsabilidade.Show(Me)
-        Catch ex As Exception
-            frmCadastroTermoResponsabilidade.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub UARToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroUAR.Show(Me)
-        Catch ex As Exception
-            frmCadastroUAR.BringToFront()
-        End Try
-    End Sub
 
     Private Sub CópiaDeSegurançaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CópiaDeSegurançaToolStripMenuItem.Click
         Try
@@ -440,22 +324,6 @@ Public Class frmPrincipal
 
 #Region "USUÁRIOS"
 
-    Private Sub UsuáriosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroUsuarios.Show(Me)
-        Catch ex As Exception
-            frmCadastroUsuarios.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub PerfilDeUsuáriosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroPermissaoMenu.Show(Me)
-        Catch ex As Exception
-            frmCadastroPermissaoMenu.BringToFront()
-        End Try
-    End Sub
-
     Private Sub SairToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
@@ -473,86 +341,6 @@ Public Class frmPrincipal
 
 #End Region
 
-    Private Sub AdBensToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroBens.Show(Me)
-        Catch ex As Exception
-            frmCadastroBens.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub mnu3Movim03_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmPesquisaBaixa.Show(Me)
-        Catch ex As Exception
-            frmPesquisaBaixa.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub ODIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroODI.Show(Me)
-        Catch ex As Exception
-            frmCadastroODI.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub ContaContábilToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroContaContabil.Show(Me)
-        Catch ex As Exception
-            frmCadastroContaContabil.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub CentroModularToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroCentroModular.Show(Me)
-        Catch ex As Exception
-            frmCadastroCentroModular.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub ImportaçãoExportaçãoArquivosDBFToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmExportacaoDBF.Show(Me)
-        Catch ex As Exception
-            frmExportacaoDBF.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub AtributosToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroAtributos.Show(Me)
-        Catch ex As Exception
-            frmCadastroAtributos.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub RelacionamentoDeTabelasEAtributosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroRelacTabela.Show(Me)
-        Catch ex As Exception
-            frmCadastroRelacTabela.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub TabelaDeAtributosToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroTabelaAtributo.Show(Me)
-        Catch ex As Exception
-            frmCadastroTabelaAtributo.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub ConcessãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroConcessao.Show(Me)
-        Catch ex As Exception
-            frmCadastroConcessao.BringToFront()
-        End Try
-    End Sub
-
     ''' <summary>
     ''' The handler name differs from the item it serves. The Handles clause binds it to
     ''' CadastroDoImobParaExcelToolStripMenuItem, and that is the name permission rows must use.
@@ -562,22 +350,6 @@ Public Class frmPrincipal
             frmExportacaoExcelImob.Show(Me)
         Catch ex As Exception
             frmExportacaoExcelImob.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub CargaInicialDepreciaçãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmManutencaoCargaDepre.Show(Me)
-        Catch ex As Exception
-            frmManutencaoCargaDepre.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub PesquisarValoresDasUARsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmManutencaoValorUAR.Show(Me)
-        Catch ex As Exception
-            frmManutencaoValorUAR.BringToFront()
         End Try
     End Sub
 
@@ -593,26 +365,10 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub ArquivoManifestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmManifest.Show(Me)
-        Catch ex As Exception
-            frmManifest.BringToFront()
-        End Try
-    End Sub
-
     Private Sub checkUpdateImob(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         StartUpdate()
 
-    End Sub
-
-    Private Sub impImob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmImportaImobAntigo.Show(Me)
-        Catch ex As Exception
-            frmImportaImobAntigo.BringToFront()
-        End Try
     End Sub
 
     Private Sub TotalPorContaEODIToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TotalPorContaEODIToolStripMenuItem.Click
@@ -646,51 +402,12 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub transfBens_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmTransferencia.Show(Me)
-        Catch ex As Exception
-            frmTransferencia.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub resumoMedidores_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmResumoMedidor.Show(Me)
-        Catch ex As Exception
-            frmResumoMedidor.BringToFront()
-        End Try
-    End Sub
-
     Private Sub relAuditoriaInterna_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles relAuditoriaInterna.Click
         Try
             frmRelAuditoriaInterna.Show(Me)
         Catch ex As Exception
             frmRelAuditoriaInterna.BringToFront()
         End Try
-    End Sub
-
-    Private Sub impAdBaixaVida_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmImportacaoBaixasVida.Show(Me)
-        Catch ex As Exception
-            frmImportacaoBaixasVida.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub impAdicoesVida_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmImportacaoAdicoesVida.Show(Me)
-        Catch ex As Exception
-            frmImportacaoAdicoesVida.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub LotaçãoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' This creates a new instance on every call, so each click opens another window instead of
-        ' reusing one.
-        Dim frmLotacao As New frmCadastroLotacao
-        frmLotacao.Show(Me)
     End Sub
 
     Private Sub mnMovBensMassa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnMovBensMassa.Click
@@ -701,67 +418,11 @@ Public Class frmPrincipal
         End Try
     End Sub
 
-    Private Sub mnObrigEspeciais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroObrigEspec.Show(Me)
-        Catch ex As Exception
-            frmCadastroObrigEspec.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub nmAlterTabImob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmManutencaoImob.Show(Me)
-        Catch ex As Exception
-            frmManutencaoImob.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub BensDeMassa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmTransfBensMassa.Show(Me)
-        Catch ex As Exception
-            frmTransfBensMassa.BringToFront()
-        End Try
-    End Sub
-
     Private Sub transfBensMassa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles transfBensMassa.Click
         Try
             frmRelTransfBensMassa.Show(Me)
         Catch ex As Exception
             frmRelTransfBensMassa.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub relRcp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmExportacaoRcp.Show(Me)
-        Catch ex As Exception
-            frmExportacaoRcp.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub btAdBens_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmCadastroBens.Show(Me)
-        Catch ex As Exception
-            frmCadastroBens.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub btBaixaUar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmBaixaBens.Show(Me)
-        Catch ex As Exception
-            frmBaixaBens.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub btProcDepre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmRazaoAuxiliar.Show(Me)
-        Catch ex As Exception
-            frmRazaoAuxiliar.BringToFront()
         End Try
     End Sub
 
@@ -802,14 +463,6 @@ Public Class frmPrincipal
             frmMySqlRestore.Show(Me)
         Catch ex As Exception
             frmMySqlRestore.BringToFront()
-        End Try
-    End Sub
-
-    Private Sub mnuLevantamento367_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Try
-            frmLevantamento367.Show(Me)
-        Catch ex As Exception
-            frmLevantamento367.BringToFront()
         End Try
     End Sub
 

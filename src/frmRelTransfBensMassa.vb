@@ -64,6 +64,6 @@ Public Class frmRelTransfBensMassa
 
     Private Sub frmRelSaldoConta_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Opens on the open period rather than today's date.
-        dtpMesAno.Value = getMesAberto() & "/" & getAnoAberto()
+        dtpMesAno.Value = getMesAtivo() & "/" & getAnoAtivo()
     End Sub
 End Class

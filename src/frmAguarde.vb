@@ -1,0 +1,3 @@
+Public Class frmAguarde
+
+End Class

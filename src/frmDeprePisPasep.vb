@@ -1,0 +1,3 @@
+Public Class frmDeprePisPasep
+    Inherits System.Windows.Forms.Form
+End Class

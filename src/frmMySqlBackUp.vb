@@ -1,0 +1,3 @@
+Public Class frmMySqlBackUp
+    Inherits System.Windows.Forms.Form
+End Class

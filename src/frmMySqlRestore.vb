@@ -1,0 +1,3 @@
+Public Class frmMySqlRestore
+    Inherits System.Windows.Forms.Form
+End Class

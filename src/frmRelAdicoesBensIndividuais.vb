@@ -1,0 +1,3 @@
+Public Class frmRelAdicoesBensIndividuais
+    Inherits System.Windows.Forms.Form
+End Class

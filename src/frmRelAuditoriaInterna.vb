@@ -1,0 +1,3 @@
+Public Class frmRelAuditoriaInterna
+    Inherits System.Windows.Forms.Form
+End Class

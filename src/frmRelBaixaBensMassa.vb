@@ -1,0 +1,3 @@
+Public Class frmRelBaixaBensMassa
+    Inherits System.Windows.Forms.Form
+End Class

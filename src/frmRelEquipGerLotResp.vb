@@ -1,0 +1,3 @@
+Public Class frmRelEquipGerLotResp
+    Inherits System.Windows.Forms.Form
+End Class

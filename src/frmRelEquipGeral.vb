@@ -1,0 +1,3 @@
+Public Class frmRelEquipGeral
+    Inherits System.Windows.Forms.Form
+End Class

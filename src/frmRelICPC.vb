@@ -1,0 +1,3 @@
+Public Class frmRelICPC
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRelMovBensMassa
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRelMutacaoAis
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRelOdi
+    Inherits System.Windows.Forms.Form
+End Class

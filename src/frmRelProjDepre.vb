@@ -1,0 +1,3 @@
+Public Class frmRelProjDepre
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmRelTipoUc
+    Inherits System.Windows.Forms.Form
+End Class

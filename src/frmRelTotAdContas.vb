@@ -1,0 +1,3 @@
+Public Class frmRelTotAdContas
+    Inherits System.Windows.Forms.Form
+End Class

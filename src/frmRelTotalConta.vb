@@ -1,0 +1,3 @@
+Public Class frmRelTotalConta
+    Inherits System.Windows.Forms.Form
+End Class

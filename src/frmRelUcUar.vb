@@ -1,0 +1,3 @@
+Public Class frmRelUcUar
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,15 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+Public Class frmRelatorio
+
+    Public cryRpt As ReportDocument
+
+    Private Sub frmRelatorio_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        crvRelatorio.ReportSource = cryRpt
+    End Sub
+
+    Private Sub frmRelatorio_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmResumoBaixaConta
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class frmTotalConta
+    Inherits System.Windows.Forms.Form
+End Class

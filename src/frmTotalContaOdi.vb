@@ -1,0 +1,3 @@
+Public Class frmTotalContaOdi
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,97 @@
+' Início do programa: conexão, login, perfis de menu e troca de empresa.
+Public Class InicioTests
+    Implements IDisposable
+
+    Public Sub New()
+        PrepararEmpresa(2)
+        PrepararEmpresa(1)
+        EmpresaEscolhida = 1
+        Rodar(Sub()
+                  Executar("DELETE FROM `nss`.`usuarios`")
+                  Executar("DELETE FROM `nss`.`permissao_menu_det`")
+                  Executar("INSERT INTO `nss`.`usuarios` (`id`, `login`, `nome`, `senha`, `administrador`, `perfil_menu`) VALUES (7, 'maria', 'Maria Silva', ?, 0, 5)", Crypt("s3nh@"))
+              End Sub)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        FecharJanelas()
+    End Sub
+
+    Private Function Entrar(ByVal login As String, ByVal senha As String) As List(Of String)
+        Return Rodar(Sub()
+                         Telas.frmLogin.Show()
+                         Telas.frmLogin.txtUsuario.Text = login
+                         Telas.frmLogin.txtSenha.Text = senha
+                         Telas.frmLogin.btEntrar.PerformClick()
+                     End Sub)
+    End Function
+
+    <Fact>
+    Public Sub LoginDigitadoAbreAJanelaPrincipalComABarraDeStatus()
+        Assert.Empty(Entrar("maria", "s3nh@"))
+
+        Assert.True(Telas.frmPrincipal.Visible)
+        Assert.Equal("localhost", Telas.frmPrincipal.labelHostname.Text)
+        Assert.Equal("Maria Silva", Telas.frmPrincipal.labelUsername.Text)
+        Assert.Equal("Empresa 1", Telas.frmPrincipal.labelNomeEmpresa.Text)
+        Assert.Equal("03/2011", Telas.frmPrincipal.lblMesAnoAberto.Text)
+        Assert.Equal("patrimonio_1", Ler("SELECT DATABASE()"))
+    End Sub
+
+    <Fact>
+    Public Sub LoginComSenhaErradaOuSemUsuarioFicaNoLogin()
+        Assert.Equal({"A senha digitada está incorreta!"}, Entrar("maria", "errada"))
+        Assert.Equal({"Por favor, digite o nome do usuário."}, Entrar("  ", "s3nh@"))
+        Assert.Equal({"Usuário não encontrado!"}, Entrar("ninguem", "x"))
+        Assert.True(Telas.frmLogin.Visible)
+        Assert.False(Application.OpenForms.OfType(Of frmPrincipal)().Any())
+    End Sub
+
+    <Fact>
+    Public Sub PerfilDeMenuEscondeOsItensNomeados()
+        Rodar(Sub()
+                  Executar("INSERT INTO `nss`.`permissao_menu_det` (`id_permissao`, `name`, `habilitado`) VALUES (5, 'MensaisToolStripMenuItem', 0), (5, 'bensMassaToolStripMenuItem', 0), (6, 'ucTotDepre', 0)")
+              End Sub)
+        Entrar("maria", "s3nh@")
+
+        Assert.False(Telas.frmPrincipal.MensaisToolStripMenuItem.Enabled)
+        Assert.False(Telas.frmPrincipal.bensMassaToolStripMenuItem.Enabled)
+        Assert.True(Telas.frmPrincipal.ucTotDepre.Enabled)
+        Assert.True(Telas.frmPrincipal.menuBensIndividuais.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub TrocarEmpresaMudaOBancoEAEmpresaDaBarraDeStatus()
+        Entrar("admin", "SENHA_MESTRE" & Now.Year & "*")
+        Assert.Equal("Administrador", Telas.frmPrincipal.labelUsername.Text)
+
+        Telas.frmPrincipal.TrocarEmpresaToolStripMenuItem.PerformClick()
+        Telas.frmSelecionarRegional.lstEmpresas.SelectedValue = 2
+        Telas.frmSelecionarRegional.btSelecionar.PerformClick()
+
+        Assert.Equal("Empresa 2", Telas.frmPrincipal.labelNomeEmpresa.Text)
+        Assert.Equal("patrimonio_2", Ler("SELECT DATABASE()"))
+    End Sub
+
+    <Fact>
+    Public Sub ConfiguracaoGravaORegistroELoginConectaComEla()
+        My.Computer.Registry.SetValue(ChaveRegistro, "MySqlHostName", "")
+        Rodar(Sub()
+                  Telas.frmMySqlConfig.formQueChamou = "frmLogin"
+                  Telas.frmMySqlConfig.Show()
+                  Telas.frmMySqlConfig.txtHost.Text = "localhost"
+                  Telas.frmMySqlConfig.txtPorta.Text = "3306"
+                  Telas.frmMySqlConfig.txtUsuario.Text = "imob"
+                  Telas.frmMySqlConfig.txtSenha.Text = "imob"
+                  Telas.frmMySqlConfig.btSalvar.PerformClick()
+              End Sub)
+
+        Assert.Equal("localhost", My.Computer.Registry.GetValue(ChaveRegistro, "MySqlHostName", ""))
+        Assert.Equal("3306", My.Computer.Registry.GetValue(ChaveRegistro, "MySqlPort", ""))
+        Assert.Equal("imob", My.Computer.Registry.GetValue(ChaveRegistro, "MySqlUserName", ""))
+        Assert.Equal(Crypt("imob"), My.Computer.Registry.GetValue(ChaveRegistro, "MySqlPassWord", ""))
+        Assert.True(Telas.frmLogin.Visible)
+        Assert.Equal("localhost", Telas.frmLogin.labelServidor.Text)
+    End Sub
+
+End Class
