@@ -9,7 +9,7 @@ export LANG=pt_BR.UTF-8 MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLO
 instalar() {
   local falta=""
   for p in mono-runtime libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil libmono-system-data-datasetextensions4.0-cil \
-           libmono-system-xml-linq4.0-cil libmono-system-runtime-serialization4.0-cil \
+           libmono-system-xml-linq4.0-cil libmono-system-runtime-serialization4.0-cil mono-devel \
            mariadb-server mariadb-client xvfb xauth; do
     dpkg -s "$p" >/dev/null 2>&1 || falta="$falta $p"
   done
@@ -41,7 +41,7 @@ case "${1:-}" in
     dotnet build tests/IMOB2011.Tests.vbproj -c Release -v q -nologo
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net4*/ | tail -n 1)
     xvfb-run -a -s "-screen 0 1280x1024x24" \
-      mono "$runner/xunit.console.exe" tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none -noappdomain
+      mono "$runner/xunit.console.exe" tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none
     ;;
   start)
     shift

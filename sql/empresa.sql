@@ -162,3 +162,11 @@ CREATE TABLE IF NOT EXISTS `cad_tabela` (
   `flg_empresa` CHAR(1) NULL,
   PRIMARY KEY (`tabela`, `codigo`)
 );
+
+CREATE TABLE IF NOT EXISTS `lotacao` (
+  `id_lotacao` INT NOT NULL PRIMARY KEY,
+  `descricao` VARCHAR(100) NOT NULL,
+  `responsavel` VARCHAR(100) NULL
+);
+
+ALTER TABLE `imob` ADD COLUMN IF NOT EXISTS `id_lotacao` INT NULL;

@@ -19,7 +19,7 @@ Public Module modPrincipal
     Public mySqlDataBase As String = "patrimonio"
 
     ' Pasta do programa; guarda rel\ e sql\.
-    Public caminhoRel As String = My.Application.Info.DirectoryPath
+    Public caminhoRel As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location)
 
     Public conexao As New ADODB.Connection
 
@@ -122,6 +122,28 @@ Public Module modPrincipal
         Consultar("SELECT `nome`, `cnpj`, ? AS `texto1`, ? AS `texto2` FROM `empresa` LIMIT 1", rs, texto1, texto2)
         Return rs
     End Function
+
+    ' Fim comum dos relatórios novos: com linhas, o .rpt recebe os dados, o cabeçalho padrão e
+    ' os parâmetros e abre num frmRelatorio sobre o formulário; sem linhas, avisa.
+    Public Sub MostrarRelatorio(ByVal dono As Form, ByVal dados As Object, ByVal linhas As Integer, ByVal arquivo As String, _
+                                ByVal titulo As String, ByVal rotulo As String, ByVal descricao As String)
+        If linhas = 0 Then
+            MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
+            Exit Sub
+        End If
+
+        Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        cryRpt.Load(caminhoRel & "\rel\" & arquivo)
+        cryRpt.SetDataSource(dados)
+        cryRpt.Subreports("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("", ""))
+        cryRpt.SetParameterValue("pTitulo", titulo)
+        cryRpt.SetParameterValue("pLabel", rotulo)
+        cryRpt.SetParameterValue("pDescricao", descricao)
+
+        Dim frmView As New frmRelatorio
+        frmView.cryRpt = cryRpt
+        frmView.Show(dono)
+    End Sub
 
     Public Function FormatarData(ByVal data As useDateTimePicker, ByVal tipo As Integer) As String
         Return Format(data.Value, "dd/MM/yyyy")
