@@ -10,7 +10,7 @@ instalar() {
   local falta=""
   for p in mono-runtime libmono-system-windows-forms4.0-cil libmono-system-data4.0-cil libmono-system-data-datasetextensions4.0-cil \
            libmono-system-xml-linq4.0-cil libmono-system-runtime-serialization4.0-cil mono-devel \
-           mariadb-server mariadb-client xvfb xauth; do
+           mariadb-server mariadb-client xvfb xauth xdotool; do
     dpkg -s "$p" >/dev/null 2>&1 || falta="$falta $p"
   done
   if [ -n "$falta" ]; then
@@ -40,8 +40,14 @@ case "${1:-}" in
   test)
     dotnet build tests/IMOB2011.Tests.vbproj -c Release -v q -nologo
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net4*/ | tail -n 1)
+    set +e
     xvfb-run -a -s "-screen 0 1280x1024x24" \
-      mono "$runner/xunit.console.exe" tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none
+      mono "$runner/xunit.console.exe" tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none | tee /tmp/imob-testes.log
+    status=${PIPESTATUS[0]}
+    set -e
+    grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' /tmp/imob-testes.log |
+      awk -F'[:,] *' '{print $2 - $4 - $6 " passed, " $4 + $6 " failed"}'
+    exit "$status"
     ;;
   start)
     shift

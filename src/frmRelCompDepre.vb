@@ -114,6 +114,6 @@ Public Class frmRelCompDepre
 
         mes = Formatar(mes, "##", True)
 
-        dtpMesAno.Text = DateSerial(ano, mes, 1)
+        dtpMesAno.Value = DateSerial(ano, mes, 1)
     End Sub
 End Class

@@ -94,4 +94,31 @@ Public Class InicioTests
         Assert.Equal("localhost", Telas.frmLogin.labelServidor.Text)
     End Sub
 
+    ' Abre o programa com /u: e /s: e espera a linha de rastreamento do login; para o admin,
+    ' que só grava depois de escolher a empresa, responde a janela de empresas com Enter.
+    Private Function LoginPelaLinhaDeComando(ByVal argumentos As String, ByVal idUsuario As Integer) As Boolean
+        Dim programa As New Process
+        programa.StartInfo = New ProcessStartInfo("mono", """" & IO.Path.Combine(caminhoRel, "IMOB2011.exe") & """ " & argumentos) With {.UseShellExecute = False}
+        programa.Start()
+        Try
+            For tentativa As Integer = 1 To 60
+                Threading.Thread.Sleep(500)
+                If CInt(Ler("SELECT COUNT(*) FROM `nss`.`rastreamento` WHERE `id_usuario` = ? AND `descricao` = 'Entrou no sistema.'", idUsuario)) > 0 Then Return True
+                If idUsuario = 0 Then Shell("xdotool search --name ""Selecionar Empresa"" windowfocus --sync key Return", AppWinStyle.Hide, True, 5000)
+            Next
+            Return False
+        Finally
+            programa.Kill()
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub LoginPelaLinhaDeComandoParaUsuarioEAdmin()
+        Rodar(Sub() Executar("DELETE FROM `nss`.`rastreamento`"))
+        Assert.True(LoginPelaLinhaDeComando("/u:maria /s:s3nh@", 7))
+        Assert.NotNull(Ler("SELECT `ultimo_acesso` FROM `nss`.`usuarios` WHERE `id` = 7"))
+        Assert.Equal("maria", My.Computer.Registry.GetValue(ChaveRegistro, "UltimoLoginUtilizado", ""))
+        Assert.True(LoginPelaLinhaDeComando("/u:admin /s:SENHA_MESTRE" & Now.Year & "*", 0))
+    End Sub
+
 End Class
