@@ -40,13 +40,18 @@ case "${1:-}" in
   test)
     dotnet build tests/IMOB2011.Tests.vbproj -c Release -v q -nologo
     runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net4*/ | tail -n 1)
-    set +e
-    xvfb-run -a -s "-screen 0 1280x1024x24" \
-      mono "$runner/xunit.console.exe" tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none | tee /tmp/imob-testes.log
-    status=${PIPESTATUS[0]}
-    set -e
+    # Uma execução do Mono por classe de teste: sob o Mono, o estado das janelas modais de uma
+    # classe pode vazar para a seguinte no mesmo processo.
+    status=0
+    : > /tmp/imob-testes.log
+    for classe in $(grep -ho '^Public Class [A-Za-z]*Tests' tests/*.vb | awk '{print $3}'); do
+      xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner/xunit.console.exe" \
+        tests/bin/Release/net48/IMOB2011.Tests.dll -noshadow -parallel none -class "IMOB2011.Tests.$classe" |
+        tee -a /tmp/imob-testes.log
+      [ "${PIPESTATUS[0]}" -eq 0 ] || status=1
+    done
     grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' /tmp/imob-testes.log |
-      awk -F'[:,] *' '{print $2 - $4 - $6 " passed, " $4 + $6 " failed"}'
+      awk -F'[:,] *' '{t += $2; f += $4 + $6} END {print t - f " passed, " f " failed"}'
     exit "$status"
     ;;
   start)
