@@ -86,32 +86,6 @@ Namespace ADODB
             End Get
         End Property
 
-        ''' <summary>The database currently in use on the server ("" when none).</summary>
-        Public ReadOnly Property DefaultDatabase As String
-            Get
-                Using comando As New MySqlCommand("SELECT DATABASE()", ConexaoAberta())
-                    Dim valor As Object = comando.ExecuteScalar()
-                    If valor Is Nothing OrElse TypeOf valor Is DBNull Then Return ""
-                    Return CStr(valor)
-                End Using
-            End Get
-        End Property
-
-        ''' <summary>The MySqlConnector connection underneath (Nothing when closed).</summary>
-        Public ReadOnly Property NativeConnection As MySqlConnection
-            Get
-                Return _conexao
-            End Get
-        End Property
-
-        ''' <summary>Runs the SQL. Returns an open Recordset with the rows when the statement yields a result set, else a closed one.</summary>
-        Public Function Execute(CommandText As String) As Recordset
-            Dim rs As New Recordset()
-            rs.Open(CommandText, Me)
-            If rs.Fields.Count = 0 Then rs.Close()
-            Return rs
-        End Function
-
         Friend Function ConexaoAberta() As MySqlConnection
             If State <> ObjectStateEnum.adStateOpen Then Throw New InvalidOperationException(ObjetoFechado)
             Return _conexao
@@ -386,13 +360,6 @@ Namespace ADODB
             Get
                 ExigirAberto()
                 Return _posicao >= _linhas.Count
-            End Get
-        End Property
-
-        Public ReadOnly Property BOF As Boolean
-            Get
-                ExigirAberto()
-                Return _linhas.Count = 0 OrElse _posicao < 0
             End Get
         End Property
 

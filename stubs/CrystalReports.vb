@@ -31,11 +31,6 @@ Namespace CrystalDecisions.Shared
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _nomes.Count
-            End Get
-        End Property
     End Class
 
 End Namespace
@@ -167,18 +162,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     _nomes.Add(name)
                 End If
                 Return sub1
-            End Get
-        End Property
-
-        Public ReadOnly Property Names As IList(Of String)
-            Get
-                Return _nomes.AsReadOnly()
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _nomes.Count
             End Get
         End Property
 

@@ -68,39 +68,14 @@ Namespace GemBox.Spreadsheet
     End Class
 
     Public Class ExcelWorksheetCollection
-        Implements IEnumerable(Of ExcelWorksheet)
-
         Private ReadOnly _arquivo As ExcelFile
-        Private ReadOnly _itens As New List(Of ExcelWorksheet)
 
         Friend Sub New(arquivo As ExcelFile)
             _arquivo = arquivo
         End Sub
 
         Public Function Add(name As String) As ExcelWorksheet
-            Dim planilha As New ExcelWorksheet(_arquivo, _arquivo.Pasta.CreateSheet(name))
-            _itens.Add(planilha)
-            Return planilha
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _itens.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As ExcelWorksheet
-            Get
-                Return _itens(index)
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of ExcelWorksheet) Implements IEnumerable(Of ExcelWorksheet).GetEnumerator
-            Return _itens.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
+            Return New ExcelWorksheet(_arquivo, _arquivo.Pasta.CreateSheet(name))
         End Function
     End Class
 
@@ -116,12 +91,6 @@ Namespace GemBox.Spreadsheet
             _celulas = New CellRange(Me)
             _colunas = New ExcelColumnCollection(Me)
         End Sub
-
-        Public ReadOnly Property Name As String
-            Get
-                Return _folha.SheetName
-            End Get
-        End Property
 
         ''' <summary>Cells(row, col), both zero-based.</summary>
         Public ReadOnly Property Cells As CellRange
