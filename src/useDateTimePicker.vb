@@ -17,11 +17,12 @@ Public Class useDateTimePicker
         End Set
     End Property
 
+    ' A data como dd/MM/yyyy, ou vazio quando o campo não tem uma data válida.
     <System.ComponentModel.Browsable(True)> _
     Public Overrides Property Text As String
         Get
             If Value.HasValue Then Return Format(Value.Value, "dd/MM/yyyy")
-            Return txtData.Text.Trim
+            Return ""
         End Get
         Set(ByVal valor As String)
             txtData.Text = valor

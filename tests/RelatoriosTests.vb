@@ -26,6 +26,7 @@ Public Class RelatoriosTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     Private Function Linhas() As DataTable
@@ -129,13 +130,17 @@ Public Class RelatoriosTests
     End Sub
 
     <Fact>
-    Public Sub AdicoesDeBensDeMassaSoFiltramOPeriodoComDuasDatasCompletas()
+    Public Sub AdicoesDeBensDeMassaSoFiltramOPeriodoComDuasDatasValidas()
         Telas.frmPrincipal.mnuAdBensMassaMenuItem.PerformClick()
         Dim tela = Telas.frmRelAdBensMassa
         Rodar(Sub() tela.btImprimir.PerformClick())
         Assert.Equal({"M003"}, Coluna("patrimonio"))
 
         tela.dtpDataInicial.Text = "01/03/20"
+        Rodar(Sub() tela.btImprimir.PerformClick())
+        Assert.Equal({"M003", "M005"}, Coluna("patrimonio"))
+
+        tela.dtpDataInicial.Text = "31/02/2011"
         Rodar(Sub() tela.btImprimir.PerformClick())
         Assert.Equal({"M003", "M005"}, Coluna("patrimonio"))
     End Sub
