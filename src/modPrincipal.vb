@@ -25,9 +25,11 @@ Public Module modPrincipal
 
     Public Function Conectar(ByVal host As String, ByVal port As String, ByVal banco As String, ByVal usuario As String, ByVal senha As String) As Boolean
         Try
+            ' A conexão atual só é trocada quando a nova abre.
+            Dim nova As New ADODB.Connection
+            nova.Open("Server=" & host & ";Port=" & port & ";Database=" & banco & ";Uid=" & usuario & ";Pwd=" & senha & ";CharSet=utf8mb4;")
             Desconectar()
-            conexao = New ADODB.Connection
-            conexao.Open("Server=" & host & ";Port=" & port & ";Database=" & banco & ";Uid=" & usuario & ";Pwd=" & senha & ";CharSet=utf8mb4;")
+            conexao = nova
             Return True
         Catch ex As Exception
             Return False
