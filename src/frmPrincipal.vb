@@ -354,8 +354,8 @@ Public Class frmPrincipal
     End Sub
 
     ''' <summary>
-    ''' Unlike at load, this is modeless. The handler returns before a company is chosen, and
-    ''' nothing here reruns the Load steps that fill the status bar.
+    ''' Unlike at load, this is modeless. The handler returns before a company is chosen;
+    ''' frmSelecionarRegional fills the status bar's company and open month when one is.
     ''' </summary>
     Private Sub TrocarEmpresaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrocarEmpresaToolStripMenuItem.Click
         Try

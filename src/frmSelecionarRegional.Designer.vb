@@ -42,6 +42,7 @@ Partial Class frmSelecionarRegional
         Me.ClientSize = New System.Drawing.Size(324, 215)
         Me.Controls.Add(Me.lstEmpresas)
         Me.Controls.Add(Me.btSelecionar)
+        Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False

@@ -20,6 +20,11 @@ Public Class frmSelecionarRegional
         lstEmpresas.DataSource = empresas
     End Sub
 
+    ' Sem empresa escolhida (o banco atual ainda é o patrimonio) a janela não fecha.
+    Private Sub frmSelecionarRegional_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If mySqlDataBase = "patrimonio" Then e.Cancel = True
+    End Sub
+
     ' O banco da empresa escolhida, patrimonio_<id>, passa a ser o banco atual.
     Private Sub btSelecionar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSelecionar.Click, lstEmpresas.DoubleClick
         If lstEmpresas.SelectedIndex < 0 Then
@@ -30,6 +35,8 @@ Public Class frmSelecionarRegional
         If Executar("USE `patrimonio_" & CInt(lstEmpresas.SelectedValue) & "`") Then
             mySqlDataBase = "patrimonio_" & CInt(lstEmpresas.SelectedValue)
             frmPrincipal.labelNomeEmpresa.Text = lstEmpresas.Text
+            ' Na troca de empresa (não modal) o Load de frmPrincipal não roda de novo.
+            If Not Me.Modal Then frmPrincipal.lblMesAnoAberto.Text = getMesAtivo() & "/" & getAnoAtivo()
             Me.Close()
         End If
     End Sub
