@@ -25,6 +25,7 @@ Public Class AdicoesBaixasTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     ' Clica em Imprimir do formulário (já aberto, com o período padrão de março) e devolve as

@@ -28,10 +28,14 @@ Friend Module Apoio
         Assert.True(Conectar(mySqlHostName, mySqlPort, mySqlDataBase, mySqlUserName, mySqlPassWord))
     End Sub
 
+    ' As empresas que PrepararEmpresa criou e RemoverEmpresas ainda não apagou.
+    Private ReadOnly criadas As New List(Of Integer)
+
     ' Recria patrimonio_<id> pelo esquema do programa (atualizaBancoDeDados), com data de
     ' processamento 01/03/2011, e roda os comandos dados nele. A empresa fica selecionada.
     Public Sub PrepararEmpresa(ByVal id As Integer, ByVal ParamArray comandos() As String)
         ConfigurarConexao()
+        If Not criadas.Contains(id) Then criadas.Add(id)
         Dim banco As String = "`patrimonio_" & id & "`"
         Dim mensagens = Rodar(Sub()
                                   Executar("DROP DATABASE IF EXISTS " & banco)
@@ -47,6 +51,19 @@ Friend Module Apoio
                               End Sub)
         Assert.Empty(mensagens)
         mySqlDataBase = "patrimonio_" & id
+    End Sub
+
+    ' Apaga o banco e a linha em nss.empresas de cada empresa criada, para a lista de empresas do
+    ' programa ficar como sql/ a deixou.
+    Public Sub RemoverEmpresas()
+        ConfigurarConexao()
+        Assert.Empty(Rodar(Sub()
+                               For Each id As Integer In criadas
+                                   Executar("DROP DATABASE IF EXISTS `patrimonio_" & id & "`")
+                                   Executar("DELETE FROM `nss`.`empresas` WHERE `id` = ?", id)
+                               Next
+                           End Sub))
+        criadas.Clear()
     End Sub
 
     ' Um valor lido do banco atual.

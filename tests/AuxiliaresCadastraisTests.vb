@@ -20,6 +20,7 @@ Public Class AuxiliaresCadastraisTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     ' Clica em Imprimir sem mensagem e devolve as linhas que o visualizador mostra.

@@ -6,6 +6,7 @@ Public Class BackupTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
         IO.File.Delete(arquivo)
     End Sub
 

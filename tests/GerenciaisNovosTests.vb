@@ -5,6 +5,7 @@ Public Class GerenciaisNovosTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     Private Function Linhas() As DataTable

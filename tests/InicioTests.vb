@@ -3,9 +3,9 @@ Public Class InicioTests
     Implements IDisposable
 
     Public Sub New()
-        PrepararEmpresa(2)
-        PrepararEmpresa(1)
-        EmpresaEscolhida = 1
+        PrepararEmpresa(22, "UPDATE `config` SET `data_processamento` = '2011-04-01'")
+        PrepararEmpresa(21)
+        EmpresaEscolhida = 21
         Rodar(Sub()
                   Executar("DELETE FROM `nss`.`usuarios`")
                   Executar("DELETE FROM `nss`.`permissao_menu_det`")
@@ -15,6 +15,7 @@ Public Class InicioTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     Private Function Entrar(ByVal login As String, ByVal senha As String) As List(Of String)
@@ -33,9 +34,9 @@ Public Class InicioTests
         Assert.True(Telas.frmPrincipal.Visible)
         Assert.Equal("localhost", Telas.frmPrincipal.labelHostname.Text)
         Assert.Equal("Maria Silva", Telas.frmPrincipal.labelUsername.Text)
-        Assert.Equal("Empresa 1", Telas.frmPrincipal.labelNomeEmpresa.Text)
+        Assert.Equal("Empresa 21", Telas.frmPrincipal.labelNomeEmpresa.Text)
         Assert.Equal("03/2011", Telas.frmPrincipal.lblMesAnoAberto.Text)
-        Assert.Equal("patrimonio_1", Ler("SELECT DATABASE()"))
+        Assert.Equal("patrimonio_21", Ler("SELECT DATABASE()"))
     End Sub
 
     <Fact>
@@ -61,16 +62,34 @@ Public Class InicioTests
     End Sub
 
     <Fact>
-    Public Sub TrocarEmpresaMudaOBancoEAEmpresaDaBarraDeStatus()
+    Public Sub TrocarEmpresaMudaOBancoEAEmpresaEOMesDaBarraDeStatus()
         Entrar("admin", "SENHA_MESTRE" & Now.Year & "*")
         Assert.Equal("Administrador", Telas.frmPrincipal.labelUsername.Text)
+        Assert.Equal("03/2011", Telas.frmPrincipal.lblMesAnoAberto.Text)
 
         Telas.frmPrincipal.TrocarEmpresaToolStripMenuItem.PerformClick()
-        Telas.frmSelecionarRegional.lstEmpresas.SelectedValue = 2
+        Telas.frmSelecionarRegional.lstEmpresas.SelectedValue = 22
         Telas.frmSelecionarRegional.btSelecionar.PerformClick()
 
-        Assert.Equal("Empresa 2", Telas.frmPrincipal.labelNomeEmpresa.Text)
-        Assert.Equal("patrimonio_2", Ler("SELECT DATABASE()"))
+        Assert.Equal("Empresa 22", Telas.frmPrincipal.labelNomeEmpresa.Text)
+        Assert.Equal("04/2011", Telas.frmPrincipal.lblMesAnoAberto.Text)
+        Assert.Equal("patrimonio_22", Ler("SELECT DATABASE()"))
+    End Sub
+
+    <Fact>
+    Public Sub ConexaoQueFalhaAoSalvarMantemAConexaoAtual()
+        Entrar("admin", "SENHA_MESTRE" & Now.Year & "*")
+        Dim banco As Object = Nothing
+        Dim mensagens = Rodar(Sub()
+                                  Telas.frmPrincipal.ConexãoDoBancoDeDadosToolStripMenuItem.PerformClick()
+                                  Telas.frmMySqlConfig.txtPorta.Text = "3399"
+                                  Telas.frmMySqlConfig.btSalvar.PerformClick()
+                                  Telas.frmMySqlConfig.btCancelar.PerformClick()
+                                  banco = Ler("SELECT DATABASE()")
+                              End Sub)
+
+        Assert.Equal({"Não foi possível conectar ao banco de dados MySQL com as informações digitadas."}, mensagens)
+        Assert.Equal("patrimonio_21", banco)
     End Sub
 
     <Fact>

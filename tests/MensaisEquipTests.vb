@@ -4,6 +4,7 @@ Public Class MensaisEquipTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
+        RemoverEmpresas()
     End Sub
 
     ' Um bem: id, conta, odi, tuc, forma, data (dd/MM/yyyy), quantidade, quantb, valor, depreciação, cota, lotação.
