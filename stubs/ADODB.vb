@@ -11,7 +11,6 @@ Namespace ADODB
         adInteger = 3
         adSingle = 4
         adDouble = 5
-        adCurrency = 6
         adDate = 7
         adBoolean = 11
         adDecimal = 14
@@ -21,7 +20,6 @@ Namespace ADODB
         adBigInt = 20
         adUnsignedBigInt = 21
         adChar = 129
-        adNumeric = 131
         adDBDate = 133
         adDBTime = 134
         adDBTimeStamp = 135
@@ -30,15 +28,6 @@ Namespace ADODB
         adText = 202
         adVarBinary = 204
         adLongVarBinary = 205
-    End Enum
-
-    Public Enum ObjectStateEnum
-        adStateClosed = 0
-        adStateOpen = 1
-    End Enum
-
-    Public Enum ParameterDirectionEnum
-        adParamInput = 1
     End Enum
 
     ''' <summary>Messages of the errors ADO raises in the same situations.</summary>
@@ -81,22 +70,18 @@ Namespace ADODB
         ''' <summary>1 when open, 0 when closed.</summary>
         Public ReadOnly Property State As Integer
             Get
-                If _conexao IsNot Nothing AndAlso _conexao.State = ConnectionState.Open Then Return ObjectStateEnum.adStateOpen
-                Return ObjectStateEnum.adStateClosed
+                If _conexao IsNot Nothing AndAlso _conexao.State = ConnectionState.Open Then Return 1
+                Return 0
             End Get
         End Property
 
         Friend Function ConexaoAberta() As MySqlConnection
-            If State <> ObjectStateEnum.adStateOpen Then Throw New InvalidOperationException(ObjetoFechado)
+            If State <> 1 Then Throw New InvalidOperationException(ObjetoFechado)
             Return _conexao
         End Function
     End Class
 
     Public Class Parameter
-        Public Property Name As String = ""
-        Public Property Type As DataTypeEnum = DataTypeEnum.adEmpty
-        Public Property Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput
-        Public Property Size As Integer
         Public Property Value As Object
     End Class
 
@@ -109,19 +94,6 @@ Namespace ADODB
             If p Is Nothing Then Throw New ArgumentNullException(NameOf(p))
             _itens.Add(p)
         End Sub
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return _itens.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(index As Integer) As Parameter
-            Get
-                If index < 0 OrElse index >= _itens.Count Then Throw New IndexOutOfRangeException(ItemInexistente)
-                Return _itens(index)
-            End Get
-        End Property
 
         Public Function GetEnumerator() As IEnumerator(Of Parameter) Implements IEnumerable(Of Parameter).GetEnumerator
             Return _itens.GetEnumerator()
@@ -147,10 +119,10 @@ Namespace ADODB
 
         Public Function CreateParameter(Optional Name As String = "",
                                         Optional Type As DataTypeEnum = DataTypeEnum.adEmpty,
-                                        Optional Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput,
+                                        Optional Direction As Integer = 1,
                                         Optional Size As Integer = 0,
                                         Optional Value As Object = Nothing) As Parameter
-            Return New Parameter With {.Name = If(Name, ""), .Type = Type, .Direction = Direction, .Size = Size, .Value = Value}
+            Return New Parameter With {.Value = Value}
         End Function
 
         ''' <summary>Runs the statement; same result rules as Connection.Execute.</summary>
@@ -196,8 +168,6 @@ Namespace ADODB
     End Class
 
     Public Class Fields
-        Implements IEnumerable(Of Field)
-
         Private ReadOnly _itens As New List(Of Field)
 
         Friend Sub New()
@@ -207,7 +177,7 @@ Namespace ADODB
             _itens.Add(f)
         End Sub
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return _itens.Count
             End Get
@@ -229,14 +199,6 @@ Namespace ADODB
                 Return _itens(posicao)
             End Get
         End Property
-
-        Public Function GetEnumerator() As IEnumerator(Of Field) Implements IEnumerable(Of Field).GetEnumerator
-            Return _itens.GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
-        End Function
     End Class
 
     ''' <summary>The rows of one result, all read when it opens.</summary>
@@ -247,32 +209,11 @@ Namespace ADODB
         Private _linhas As New List(Of Object())
         Private _posicao As Integer
 
-        ''' <summary>
-        ''' Source is SQL text (run on ActiveConnection, a Connection or a connection string) or a Command
-        ''' (run on its own connection with its parameters). The other arguments are accepted and ignored.
-        ''' </summary>
-        Public Sub Open(Optional Source As Object = Nothing, Optional ActiveConnection As Object = Nothing,
-                        Optional CursorType As Integer = -1, Optional LockType As Integer = -1, Optional Options As Integer = -1)
+        ''' <summary>Runs the Command on its own connection with its parameters.</summary>
+        Public Sub Open(Source As Command)
             If _aberto Then Close()
-            If Source Is Nothing Then Throw New ArgumentException("The recordset has no source.", NameOf(Source))
-
-            If TypeOf Source Is Command Then
-                Dim cmd As Command = DirectCast(Source, Command)
-                If cmd.ActiveConnection Is Nothing Then Throw New InvalidOperationException(ObjetoFechado)
-                Carregar(cmd.ActiveConnection.ConexaoAberta(), cmd.CommandText, cmd.Parameters)
-            ElseIf TypeOf ActiveConnection Is Connection Then
-                Carregar(DirectCast(ActiveConnection, Connection).ConexaoAberta(), CStr(Source), Nothing)
-            ElseIf TypeOf ActiveConnection Is String Then
-                Dim temporaria As New Connection()
-                temporaria.Open(CStr(ActiveConnection))
-                Try
-                    Carregar(temporaria.ConexaoAberta(), CStr(Source), Nothing)
-                Finally
-                    temporaria.Close()
-                End Try
-            Else
-                Throw New InvalidOperationException(ObjetoFechado)
-            End If
+            If Source.ActiveConnection Is Nothing Then Throw New InvalidOperationException(ObjetoFechado)
+            Carregar(Source.ActiveConnection.ConexaoAberta(), Source.CommandText, Source.Parameters)
         End Sub
 
         Private Sub Carregar(conexao As MySqlConnection, sql As String, parametros As Parameters)
@@ -281,14 +222,12 @@ Namespace ADODB
             Dim linhas As New List(Of Object())
 
             Using comando As New MySqlCommand(sql, conexao)
-                If parametros IsNot Nothing Then
-                    For Each p As Parameter In parametros
-                        ' An unnamed MySqlParameter takes the next ? placeholder.
-                        Dim mp As New MySqlParameter()
-                        mp.Value = If(p.Value Is Nothing, DBNull.Value, p.Value)
-                        comando.Parameters.Add(mp)
-                    Next
-                End If
+                For Each p As Parameter In parametros
+                    ' An unnamed MySqlParameter takes the next ? placeholder.
+                    Dim mp As New MySqlParameter()
+                    mp.Value = If(p.Value Is Nothing, DBNull.Value, p.Value)
+                    comando.Parameters.Add(mp)
+                Next
                 Using leitor As MySqlDataReader = comando.ExecuteReader()
                     Do
                         If leitor.FieldCount > 0 Then
@@ -350,12 +289,6 @@ Namespace ADODB
             _posicao = 0
         End Sub
 
-        Public ReadOnly Property State As Integer
-            Get
-                Return If(_aberto, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
-            End Get
-        End Property
-
         Public ReadOnly Property EOF As Boolean
             Get
                 ExigirAberto()
@@ -374,11 +307,6 @@ Namespace ADODB
             ExigirAberto()
             If _posicao >= _linhas.Count Then Throw New InvalidOperationException(SemRegistroAtual)
             _posicao += 1
-        End Sub
-
-        Public Sub MoveFirst()
-            ExigirAberto()
-            _posicao = 0
         End Sub
 
         ''' <summary>The columns of the result (empty when closed or when the statement returned no rows set).</summary>

@@ -1,39 +1,8 @@
 ' Stand-in for the Crystal Reports engine and viewer, which are not rebuilt here: no .rpt file is read.
 ' A ReportDocument keeps a copy of its data, its parameters and its subreports, and renders them as plain text.
+Imports System.Collections.Specialized
 Imports System.Globalization
 Imports System.IO
-
-Namespace CrystalDecisions.Shared
-
-    ''' <summary>Report parameters as name/value pairs, in the order they were first set.</summary>
-    Public Class ParameterFields
-        Private ReadOnly _nomes As New List(Of String)
-        Private ReadOnly _valores As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
-
-        Friend Sub Definir(nome As String, valor As Object)
-            If nome Is Nothing Then Throw New ArgumentNullException(NameOf(nome))
-            If Not _valores.ContainsKey(nome) Then _nomes.Add(nome)
-            _valores(nome) = valor
-        End Sub
-
-        ''' <summary>The value set for the parameter (Nothing when it was never set).</summary>
-        Default Public ReadOnly Property Item(name As String) As Object
-            Get
-                Dim valor As Object = Nothing
-                _valores.TryGetValue(name, valor)
-                Return valor
-            End Get
-        End Property
-
-        Public ReadOnly Property Names As IList(Of String)
-            Get
-                Return _nomes.AsReadOnly()
-            End Get
-        End Property
-
-    End Class
-
-End Namespace
 
 Namespace CrystalDecisions.CrystalReports.Engine
 
@@ -41,18 +10,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private _arquivo As String
         Private _tabela As DataTable
         Private ReadOnly _subrelatorios As New Subreports()
-        Private ReadOnly _parametros As New CrystalDecisions.Shared.ParameterFields()
+        ' Report parameters by name, in the order they were first set.
+        Private ReadOnly _parametros As New OrderedDictionary(StringComparer.OrdinalIgnoreCase)
 
         ''' <summary>Keeps the file name; the file itself is not read.</summary>
         Public Sub Load(filename As String)
             _arquivo = filename
         End Sub
-
-        Public ReadOnly Property FileName As String
-            Get
-                Return _arquivo
-            End Get
-        End Property
 
         ''' <summary>
         ''' Copies the rows of an ADODB.Recordset, of a DataTable, or of a DataSet (its first table
@@ -81,7 +45,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Sub
 
         ''' <summary>The copied rows (Nothing before SetDataSource).</summary>
-        Public ReadOnly Property Table As DataTable
+        Friend ReadOnly Property Table As DataTable
             Get
                 Return _tabela
             End Get
@@ -94,26 +58,20 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Property
 
         Public Sub SetParameterValue(name As String, value As Object)
-            _parametros.Definir(name, value)
+            _parametros(name) = value
         End Sub
 
-        Public ReadOnly Property ParameterFields As CrystalDecisions.Shared.ParameterFields
-            Get
-                Return _parametros
-            End Get
-        End Property
-
         ''' <summary>The report as plain text, lines separated by vbCrLf.</summary>
-        Public Function ToText() As String
+        Friend Function ToText() As String
             Dim linhas As New List(Of String)
             linhas.Add("Relatório: " & If(_arquivo Is Nothing, "", Path.GetFileName(_arquivo.Replace("\"c, "/"c))))
-            For Each nome As String In _parametros.Names
-                linhas.Add(nome & " = " & Formatar(_parametros(nome)))
+            For Each par As DictionaryEntry In _parametros
+                linhas.Add(par.Key & " = " & Formatar(par.Value))
             Next
-            For Each par As KeyValuePair(Of String, ReportDocument) In _subrelatorios
-                Dim t As DataTable = par.Value.Table
+            For Each nome As String In _subrelatorios.Nomes
+                Dim t As DataTable = _subrelatorios(nome).Table
                 If t Is Nothing Then Continue For
-                linhas.Add(par.Key & ":")
+                linhas.Add(nome & ":")
                 For Each linha As DataRow In t.Rows
                     Dim partes As New List(Of String)
                     For Each c As DataColumn In t.Columns
@@ -144,8 +102,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     ''' <summary>Subreports by name; a name used for the first time creates its subreport.</summary>
     Public Class Subreports
-        Implements IEnumerable(Of KeyValuePair(Of String, ReportDocument))
-
         Private ReadOnly _nomes As New List(Of String)
         Private ReadOnly _itens As New Dictionary(Of String, ReportDocument)(StringComparer.OrdinalIgnoreCase)
 
@@ -165,13 +121,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public Function GetEnumerator() As IEnumerator(Of KeyValuePair(Of String, ReportDocument)) Implements IEnumerable(Of KeyValuePair(Of String, ReportDocument)).GetEnumerator
-            Return _nomes.Select(Function(n) New KeyValuePair(Of String, ReportDocument)(n, _itens(n))).ToList().GetEnumerator()
-        End Function
-
-        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return GetEnumerator()
-        End Function
+        ''' <summary>The names, in the order they were first used.</summary>
+        Friend ReadOnly Property Nomes As List(Of String)
+            Get
+                Return _nomes
+            End Get
+        End Property
     End Class
 
 End Namespace

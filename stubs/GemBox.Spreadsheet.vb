@@ -189,21 +189,7 @@ Namespace GemBox.Spreadsheet
         ''' Numbers become numeric cells, dates date cells, Boolean a logical cell, strings text cells,
         ''' Nothing/DBNull a blank cell; anything else is written as its ToString.
         ''' </summary>
-        Public Property Value As Object
-            Get
-                Dim c As ICell = Celula()
-                Select Case c.CellType
-                    Case CellType.Numeric
-                        If DateUtil.IsCellDateFormatted(c) Then Return c.DateCellValue
-                        Return c.NumericCellValue
-                    Case CellType.String
-                        Return c.StringCellValue
-                    Case CellType.Boolean
-                        Return c.BooleanCellValue
-                    Case Else
-                        Return Nothing
-                End Select
-            End Get
+        Public WriteOnly Property Value As Object
             Set(valor As Object)
                 Dim c As ICell = Celula()
                 Dim negrito As Boolean = EhNegrito(c)
@@ -266,7 +252,6 @@ Namespace GemBox.Spreadsheet
 
     Public Class ExcelFont
         Public Const BoldWeight As Integer = 700
-        Public Const NormalWeight As Integer = 400
 
         Private ReadOnly _celula As ExcelCell
 
@@ -275,10 +260,7 @@ Namespace GemBox.Spreadsheet
         End Sub
 
         ''' <summary>BoldWeight (700) or more makes the cell's font bold; less makes it normal.</summary>
-        Public Property Weight As Integer
-            Get
-                Return If(_celula.EhNegrito(_celula.Celula()), BoldWeight, NormalWeight)
-            End Get
+        Public WriteOnly Property Weight As Integer
             Set(value As Integer)
                 _celula.DefinirNegrito(value >= BoldWeight)
             End Set
