@@ -2,20 +2,33 @@
 Public Class InicioTests
     Implements IDisposable
 
+    ' A usuária maria, que a classe cria, e o último id de nss.rastreamento antes dos seus logins.
+    Private ReadOnly idMaria As Integer
+    Private ReadOnly ultimoRastreamento As Integer
+
     Public Sub New()
         PrepararEmpresa(22, "UPDATE `config` SET `data_processamento` = '2011-04-01'")
         PrepararEmpresa(21)
         EmpresaEscolhida = 21
-        Rodar(Sub()
-                  Executar("DELETE FROM `nss`.`usuarios`")
-                  Executar("DELETE FROM `nss`.`permissao_menu_det`")
-                  Executar("INSERT INTO `nss`.`usuarios` (`id`, `login`, `nome`, `senha`, `administrador`, `perfil_menu`) VALUES (7, 'maria', 'Maria Silva', ?, 0, 5)", Crypt("s3nh@"))
-              End Sub)
+        Assert.Empty(Rodar(Sub()
+                               Executar("DELETE FROM `nss`.`usuarios` WHERE `login` = 'maria'")
+                               Executar("DELETE FROM `nss`.`permissao_menu_det` WHERE `id_permissao` IN (5, 6)")
+                               Executar("INSERT INTO `nss`.`usuarios` (`login`, `nome`, `senha`, `administrador`, `perfil_menu`) VALUES ('maria', 'Maria Silva', ?, 0, 5)", Crypt("s3nh@"))
+                           End Sub))
+        idMaria = CInt(Ler("SELECT LAST_INSERT_ID()"))
+        ultimoRastreamento = CInt(Ler("SELECT COALESCE(MAX(`id`), 0) FROM `nss`.`rastreamento`"))
     End Sub
 
+    ' Apaga o que a classe gravou em nss: a usuária maria, os perfis de menu 5 e 6 e as linhas de
+    ' rastreamento dos seus logins (da maria e do admin, id 0).
     Public Sub Dispose() Implements IDisposable.Dispose
         FecharJanelas()
         RemoverEmpresas()
+        Assert.Empty(Rodar(Sub()
+                               Executar("DELETE FROM `nss`.`rastreamento` WHERE `id` > ? AND `id_usuario` IN (0, ?)", ultimoRastreamento, idMaria)
+                               Executar("DELETE FROM `nss`.`usuarios` WHERE `id` = ?", idMaria)
+                               Executar("DELETE FROM `nss`.`permissao_menu_det` WHERE `id_permissao` IN (5, 6)")
+                           End Sub))
     End Sub
 
     Private Function Entrar(ByVal login As String, ByVal senha As String) As List(Of String)
@@ -122,7 +135,7 @@ Public Class InicioTests
         Try
             For tentativa As Integer = 1 To 60
                 Threading.Thread.Sleep(500)
-                If CInt(Ler("SELECT COUNT(*) FROM `nss`.`rastreamento` WHERE `id_usuario` = ? AND `descricao` = 'Entrou no sistema.'", idUsuario)) > 0 Then Return True
+                If CInt(Ler("SELECT COUNT(*) FROM `nss`.`rastreamento` WHERE `id` > ? AND `id_usuario` = ? AND `descricao` = 'Entrou no sistema.'", ultimoRastreamento, idUsuario)) > 0 Then Return True
                 If idUsuario = 0 Then Shell("xdotool search --name ""Selecionar Empresa"" windowfocus --sync key Return", AppWinStyle.Hide, True, 5000)
             Next
             Return False
@@ -133,9 +146,8 @@ Public Class InicioTests
 
     <Fact>
     Public Sub LoginPelaLinhaDeComandoParaUsuarioEAdmin()
-        Rodar(Sub() Executar("DELETE FROM `nss`.`rastreamento`"))
-        Assert.True(LoginPelaLinhaDeComando("/u:maria /s:s3nh@", 7))
-        Assert.NotNull(Ler("SELECT `ultimo_acesso` FROM `nss`.`usuarios` WHERE `id` = 7"))
+        Assert.True(LoginPelaLinhaDeComando("/u:maria /s:s3nh@", idMaria))
+        Assert.NotNull(Ler("SELECT `ultimo_acesso` FROM `nss`.`usuarios` WHERE `id` = ?", idMaria))
         Assert.Equal("maria", My.Computer.Registry.GetValue(ChaveRegistro, "UltimoLoginUtilizado", ""))
         Assert.True(LoginPelaLinhaDeComando("/u:admin /s:SENHA_MESTRE" & Now.Year & "*", 0))
     End Sub
