@@ -122,12 +122,12 @@ Public Class frmExportacaoExcelImob
             ' "patrimonio") and the three imob date fields.
             For i = 0 To iColuna - 1
               If rs.Fields(i).Name.ToString = "id_tipo_uc" Then
-                iTipoUC = rs.Fields(i).Value
+                iTipoUC = IIf(IsDBNull(rs.Fields(i).Value), 0, rs.Fields(i).Value)
               End If
 
               ' Se for Coluna "taxa_depreciacao" não é Baixa, recarrega
               If rs.Fields(i).Name.ToString = "taxa_depreciacao" And rbBaixas.Checked = False Then
-                Dim dTX_Depre As Double = 0.0, sTipo_Bem_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_bem").Value), "", rs.Fields("id_tipo_bem").Value), sTipo_UC_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_uc").Value), "", rs.Fields("id_tipo_uc").Value), dA2_Baixa As Double = 0.0, dTensao_Baixa As Double = 0.0
+                Dim dTX_Depre As Double = 0.0, sTipo_Bem_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_bem").Value), 0, rs.Fields("id_tipo_bem").Value), sTipo_UC_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_uc").Value), 0, rs.Fields("id_tipo_uc").Value), dA2_Baixa As Double = 0.0, dTensao_Baixa As Double = 0.0
 
                 If IIf(IsDBNull(rs.Fields("tensao_trab").Value), 0, rs.Fields("tensao_trab").Value) <> 0 Then
                   dTensao_Baixa = IIf(IsDBNull(rs.Fields("tensao_trab").Value), "", rs.Fields("tensao_trab").Value)
@@ -149,7 +149,7 @@ Public Class frmExportacaoExcelImob
                 ' taxa_depreciacao in the field order.
                 Dim ssql1 As String = "SELECT tx_depre, tx_depre69 FROM cad_tipo_uc WHERE id_tipo_uc = " & iTipoUC
 
-                If consultar(ssql1, rs1) Then
+                If consultar(ssql1, rs1) AndAlso Not rs1.EOF Then
                   dTX_Depre = IIf((rs1.Fields("tx_depre").Value & "") = "", 0, rs1.Fields("tx_depre").Value)
                   ' tx_depre is the default. The listed type combinations switch to Tx_depre69,
                   ' and an empty value counts as 0.
@@ -185,14 +185,14 @@ Public Class frmExportacaoExcelImob
 
                   ' Incremental value is the unit value times the quantity still in service.
                   ' Example: valor_imob 1000, quantidade 4, quantb 1 gives 250 * 3 = 750.
-                  exWorksheet.Cells(iLinha + 1, i).Value = (dValorIncremental / dQuantidade) * (dQuantidade - dQuantb)
+                  exWorksheet.Cells(iLinha + 1, i).Value = IIf(dQuantidade = 0, 0.0, (dValorIncremental / dQuantidade) * (dQuantidade - dQuantb))
                 ElseIf rbIncremental.Checked And rs.Fields(i).Name.ToString = "depreciacao" Then
 
                   dVal_depre = IIf(IsDBNull(rs.Fields("depreciacao").Value), 0, rs.Fields("depreciacao").Value)
 
                   ' Same proportion as valor_imob. Depreciation 400 with quantidade 4 and quantb 1
                   ' exports 300.
-                  exWorksheet.Cells(iLinha + 1, i).Value = (dVal_depre / dQuantidade) * (dQuantidade - dQuantb)
+                  exWorksheet.Cells(iLinha + 1, i).Value = IIf(dQuantidade = 0, 0.0, (dVal_depre / dQuantidade) * (dQuantidade - dQuantb))
 
                 Else
                   exWorksheet.Cells(iLinha + 1, i).Value = CDbl(Format(IIf(rs.Fields(i).Value & "" = "", 0, rs.Fields(i).Value), "Standard"))
@@ -223,6 +223,9 @@ Public Class frmExportacaoExcelImob
         ' The error is only shown here, so the form is re-enabled and the wait window closed after
         ' any failure.
         MsgBox("Erro ao gerar arquivo excel, mensagem do sistema: " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Nothing)
+      Finally
+        rs.Close()
+        rs1.Close()
       End Try
 
       ' Habilita 

@@ -66,6 +66,7 @@ Public Class frmLogin
 
             posUsuario = strCommand.IndexOf("/u:")
             posUsuario2 = strCommand.IndexOf("/s:")
+            If posUsuario2 < 0 Then posUsuario2 = Len(strCommand) + 1
             LoginUsuario = Mid$(strCommand, posUsuario + 4, posUsuario2 - (posUsuario + 4))
             SenhaUsuario = Mid$(strCommand, posUsuario2 + 4)
 
@@ -150,8 +151,8 @@ Public Class frmLogin
         'fim -------------------------------------------------------------------------------------------------------------
 
         Dim strArquivoVersao As String
-        Dim dblVersaoAtual As Double
-        Dim dblVersaoNova As Double
+        Dim dblVersaoAtual As Version
+        Dim dblVersaoNova As Version
 
         strArquivoVersao = Application.StartupPath & "\version.dat"
 
@@ -159,8 +160,8 @@ Public Class frmLogin
             IO.File.WriteAllText(strArquivoVersao, Application.ProductVersion)
         End If
 
-        dblVersaoAtual = Replace(IO.File.ReadAllText(strArquivoVersao), ".", "")
-        dblVersaoNova = Replace(Application.ProductVersion, ".", "")
+        dblVersaoAtual = New Version(IO.File.ReadAllText(strArquivoVersao))
+        dblVersaoNova = New Version(Application.ProductVersion)
 
         If dblVersaoNova > dblVersaoAtual Then
             IO.File.WriteAllText(strArquivoVersao, Application.ProductVersion)

@@ -72,6 +72,7 @@ Public Class frmPrincipal
                 setMenuEnabled(MenuPrincipal, mRs.Fields("name").Value, mRs.Fields("habilitado").Value)
                 mRs.MoveNext()
             Loop
+            mRs.Close()
         End If
 
     End Sub

@@ -22,6 +22,7 @@ Public Class frmRelAdBensMassa
         frmAguarde.Show(Me)
 
         Try
+        Try
             tamMascara = Replace(getConfig("empresa.mascara_conta"), ".", "").Length()
         Catch ex As Exception
             tamMascara = 14
@@ -124,10 +125,12 @@ Public Class frmRelAdBensMassa
             End If
         End If
 
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
 
         RecSet.Close()
+        End Try
 
     End Sub
 

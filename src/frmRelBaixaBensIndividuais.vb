@@ -28,6 +28,7 @@ Public Class frmRelBaixaBensIndividuais
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         'listagem fúncional.
         strSQL = "select concat(ib.dia_baixa, '/', ib.mes_baixa, '/', ib.ano_baixa) as data, ib.quantidade as quant, ib.descricao_uar as nomeuar, ib.id_uar as uar, " &
             "(baixa.valor_imob * -1) as valor, (baixa.depreciacao * -1) as depre, ib.odi, ib.nome_uc as uc, ib.conta, 'fuar', 'espec', ib.local_instalacao as local, " &
@@ -98,10 +99,12 @@ Public Class frmRelBaixaBensIndividuais
                 MsgBox("Nenhum resultado encontrado", MsgBoxStyle.Information, "Atenção")
             End If
         End If
+        Finally
         rs.Close()
 
         Me.Enabled = True
         frmAguarde.Close()
+        End Try
     End Sub
 
     Private Sub ExecutarKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

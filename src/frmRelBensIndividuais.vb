@@ -19,6 +19,7 @@ Public Class frmRelBensIndividuais
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         ' A reference month other than the active one reads quantity, value and depreciation from
         ' that month's imob_historico rows; the active month reads current values from imob. The
         ' picker shows only month and year, so its day stays at 1 and matches CDate of "MM/yyyy"
@@ -145,7 +146,7 @@ Public Class frmRelBensIndividuais
                     ' Without a processing date setting, the header falls back to the current
                     ' month.
                     If getConfig("data_processamento").Length > 0 Then
-                        cryRpt.SetParameterValue("pDescricao", getMesAtivo() + "/" + getAnoAtivo())
+                        cryRpt.SetParameterValue("pDescricao", dtpMesAno.Text)
                     Else
                         cryRpt.SetParameterValue("pDescricao", Format((Now), "MM/yyyy"))
                     End If
@@ -161,10 +162,12 @@ Public Class frmRelBensIndividuais
 
         End If
 
+        Finally
         rec.Close()
         ' The form was disabled before the query and is re-enabled here.
         Me.Enabled = True
         frmAguarde.Close()
+        End Try
 
     End Sub
 

@@ -45,6 +45,7 @@ Public Class frmRelBensMassa
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         ' This is a text comparison, so both sides must yield the same MM/yyyy text. Any other
         ' reference month reads quantity, value and depreciation from that month's imob_historico
         ' rows instead of the current imob values.
@@ -111,8 +112,8 @@ Public Class frmRelBensMassa
                 "                                         and ih.quantidade <> coalesce(ih.quantb, 0)) " & _
                 "WHERE ib.forma_imobil = 'M' "
         Else
-            ' The quantb comparison has no coalesce here, unlike the history branch, so a row
-            ' whose quantb is NULL makes the condition NULL and is not returned.
+            ' quantb is coalesced as in the history branch, so a row whose quantb is NULL is
+            ' still returned.
             SQL = "select concat(ib.dia_imob, '/', ib.mes_imob, '/', ib.ano_imob) as data, ib.quantidade as quant, ib.descricao_uar as nomeuar, ib.id_uar as uar, ib.valor_imob as valor, ib.depreciacao as depre, " & _
                 "coalesce(ib.odi, 0) as odi, ib.nome_uc as uc, LEFT(ib.conta, 9) as conta, 'fuar', 'espec', ib.local_instalacao as local, " & _
                 " coalesce(ib.conta, '') as idPlano, " & _
@@ -163,7 +164,7 @@ Public Class frmRelBensMassa
                 "coalesce(valor_reav,0) as valor_reav, " & _
                 "coalesce(depre_cmc,0) as depre_correcao, " & _
                 "coalesce(depre_reav,0) as depre_reav " & _
-                " FROM imob ib WHERE ib.quantidade <> ib.quantb and ib.forma_imobil = 'M'"
+                " FROM imob ib WHERE ib.quantidade <> coalesce(ib.quantb, 0) and ib.forma_imobil = 'M'"
         End If
 
         ' Every filter is appended with " and". This relies on both base queries already ending in
@@ -255,13 +256,13 @@ Public Class frmRelBensMassa
                     oRpt.SetParameterValue("pLabel", "Período referência: ")
                     oRpt.SetParameterValue("pTitulo", "Relatório de Bens Massa (Analítico) ")
 
-                    ' Without a full period, the description shows the active month, or the
+                    ' Without a full period, the description shows the reference month, or the
                     ' current month when no processing date is configured.
                     If dtpDataInicial.Text.Length = 10 And dtpDataFinal.Text.Length = 10 Then
                         oRpt.SetParameterValue("pDescricao", dtpDataInicial.Text & " a " & dtpDataFinal.Text)
                     Else
                         If getConfig("data_processamento").Length > 0 Then
-                            oRpt.SetParameterValue("pDescricao", getMesAtivo() & "/" & getAnoAtivo())
+                            oRpt.SetParameterValue("pDescricao", dtpMesAno.Text)
                         Else
                             oRpt.SetParameterValue("pDescricao", Format(Now, "MM/yyyy"))
                         End If
@@ -293,9 +294,11 @@ Public Class frmRelBensMassa
             End If
         End If
 
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
         rc.Close()
+        End Try
 
     End Sub
 

@@ -28,6 +28,7 @@ Public Class frmRelCompDepre
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         ' The detailed query filters only on transf and cota_depreciacao; the picked month reaches
         ' this report only as the pDescricao label.
         If chkOdi.Checked = True Then
@@ -77,9 +78,11 @@ Public Class frmRelCompDepre
                 MsgBox("Nenhum resultado encontrado", vbInformation, "Atenção")
             End If
         End If
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
         rs.Close()
+        End Try
     End Sub
 
     Private Sub btFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFechar.Click

@@ -24,7 +24,7 @@ Public Class frmRelSaldoConta
 
         frmAguarde.Show(Me)
 
-     
+        Try
             ' The period key is yyyy followed by MM, taken from the picker's "MM/yyyy" text. The
             ' subquery keeps only each account's highest aut up to that period, so each account's
             ' latest entry is reported, and only when its saldocz is positive.
@@ -57,10 +57,12 @@ Public Class frmRelSaldoConta
                 End If
             End If
 
+        Finally
         Me.Enabled = True
 
         frmAguarde.Close()
         rst.Close()
+        End Try
 
     End Sub
 

@@ -22,6 +22,7 @@ Public Class frmRelTotDepre
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         '@ Pega as configuração se haverá a correção de uc de para uc
         intIndCorrigirDePara = getConfig("indice_correc")
 
@@ -96,9 +97,11 @@ Public Class frmRelTotDepre
 
         End If
 
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
         rst.Close()
+        End Try
 
     End Sub
 

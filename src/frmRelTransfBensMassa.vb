@@ -12,6 +12,7 @@ Public Class frmRelTransfBensMassa
         Me.Enabled = False
         frmAguarde.Show(Me)
 
+        Try
         strSQL = "SELECT * FROM transferencia "
         ' The picker shows MM/yyyy, so Right 4 is the year and Left 2 the month: "03/2011" gives
         ' '201103', matched against year then month concatenated.
@@ -42,9 +43,11 @@ Public Class frmRelTransfBensMassa
 
         End If
 
+        Finally
         Me.Enabled = True
         frmAguarde.Close()
         rst.Close()
+        End Try
 
     End Sub
 

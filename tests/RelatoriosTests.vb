@@ -50,6 +50,7 @@ Public Class RelatoriosTests
         Rodar(Sub() tela.btImprimir.PerformClick())
         Assert.Equal({"P001"}, Coluna("patrimonio"))
         Assert.Equal("380", Coluna("depre")(0))
+        Assert.Contains("pDescricao = 02/2011", UltimoRelatorio().TextoRelatorio)
     End Sub
 
     <Fact>
@@ -86,8 +87,11 @@ Public Class RelatoriosTests
         Assert.Equal({"Relatório: repBensMassa.rpt", "Relatório: repBensMassa_C.rpt", "Relatório: repBensMassa_R.rpt", "Relatório: repBensMassa_CR.rpt"}, sufixos)
         Assert.Equal({"M003", "M005"}, Coluna("patrimonio"))
 
-        tela.rdbSintetico.Checked = True
         tela.dtpMesAno.Value = New Date(2011, 2, 1)
+        Rodar(Sub() tela.btImprimir.PerformClick())
+        Assert.Contains("pDescricao = 02/2011", UltimoRelatorio().TextoRelatorio)
+
+        tela.rdbSintetico.Checked = True
         Rodar(Sub() tela.btImprimir.PerformClick())
         Assert.Contains("repBensMassaResumido_CR.rpt", UltimoRelatorio().TextoRelatorio)
         Assert.Equal({"90"}, Coluna("depre"))
@@ -104,6 +108,18 @@ Public Class RelatoriosTests
         tela.rdbCmc.Checked = True
         Rodar(Sub() tela.btImprimir.PerformClick())
         Assert.Contains("pTipRel = 2", UltimoRelatorio().TextoRelatorio)
+    End Sub
+
+    <Fact>
+    Public Sub RelatorioQueFalhaReabilitaOFormularioEFechaOAguarde()
+        Telas.frmPrincipal.ucTotDepre.PerformClick()
+        Telas.frmPrincipal.mnuAdBensMassaMenuItem.PerformClick()
+        Rodar(Sub() Executar("DELETE FROM config"))
+        For Each caso In New(Tela As Form, Botao As ToolStripButton)() {(Telas.frmRelTotDepre, Telas.frmRelTotDepre.btImprimir), (Telas.frmRelAdBensMassa, Telas.frmRelAdBensMassa.btImprimir)}
+            Assert.ThrowsAny(Of InvalidCastException)(Sub() caso.Botao.PerformClick())
+            Assert.True(caso.Tela.Enabled)
+            Assert.False(Application.OpenForms.OfType(Of frmAguarde)().Any())
+        Next
     End Sub
 
     <Fact>
@@ -215,6 +231,11 @@ Public Class RelatoriosTests
         folha = Exportar(Telas.frmExportacaoExcelImob.rbBaixas, False)
         Assert.Equal(1, folha.LastRowNum)
         Assert.Equal("P004", Valor(folha, 1, "patrimonio"))
+
+        Rodar(Sub() Executar("UPDATE imob SET id_tipo_bem = NULL, id_tipo_uc = NULL WHERE id = 5"))
+        folha = Exportar(Telas.frmExportacaoExcelImob.rbTodos, False)
+        Assert.Equal(5, folha.LastRowNum)
+        Assert.Equal(2.5, Valor(folha, 5, "taxa_depreciacao"))
     End Sub
 
     <Fact>
