@@ -127,7 +127,7 @@ Public Class frmExportacaoExcelImob
 
               ' Se for Coluna "taxa_depreciacao" não é Baixa, recarrega
               If rs.Fields(i).Name.ToString = "taxa_depreciacao" And rbBaixas.Checked = False Then
-                Dim dTX_Depre As Double = 0.0, sTipo_Bem_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_bem").Value), 0, rs.Fields("id_tipo_bem").Value), sTipo_UC_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_uc").Value), 0, rs.Fields("id_tipo_uc").Value), dA2_Baixa As Double = 0.0, dTensao_Baixa As Double = 0.0
+                Dim dTX_Depre As Double = 0.0, iTipo_Bem_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_bem").Value), 0, rs.Fields("id_tipo_bem").Value), iTipo_UC_Baixa As Integer = IIf(IsDBNull(rs.Fields("id_tipo_uc").Value), 0, rs.Fields("id_tipo_uc").Value), dA2_Baixa As Double = 0.0, dTensao_Baixa As Double = 0.0
 
                 If IIf(IsDBNull(rs.Fields("tensao_trab").Value), 0, rs.Fields("tensao_trab").Value) <> 0 Then
                   dTensao_Baixa = IIf(IsDBNull(rs.Fields("tensao_trab").Value), "", rs.Fields("tensao_trab").Value)
@@ -153,17 +153,17 @@ Public Class frmExportacaoExcelImob
                   dTX_Depre = IIf((rs1.Fields("tx_depre").Value & "") = "", 0, rs1.Fields("tx_depre").Value)
                   ' tx_depre is the default. The listed type combinations switch to Tx_depre69,
                   ' and an empty value counts as 0.
-                  If sTipo_Bem_Baixa = 9 And sTipo_UC_Baixa = 215 Then
+                  If iTipo_Bem_Baixa = 9 And iTipo_UC_Baixa = 215 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
-                  ElseIf sTipo_Bem_Baixa = 2 And sTipo_UC_Baixa = 190 Then
+                  ElseIf iTipo_Bem_Baixa = 2 And iTipo_UC_Baixa = 190 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
-                  ElseIf sTipo_UC_Baixa = 255 And Not dTensao_Baixa = 0.0 And dTensao_Baixa < 69 Then
+                  ElseIf iTipo_UC_Baixa = 255 And Not dTensao_Baixa = 0.0 And dTensao_Baixa < 69 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
-                  ElseIf sTipo_UC_Baixa = 160 And dA2_Baixa < 69 Then
+                  ElseIf iTipo_UC_Baixa = 160 And dA2_Baixa < 69 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
-                  ElseIf sTipo_UC_Baixa = 340 And dA2_Baixa < 69 Then
+                  ElseIf iTipo_UC_Baixa = 340 And dA2_Baixa < 69 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
-                  ElseIf sTipo_UC_Baixa = 125 And dA2_Baixa < 69 Then
+                  ElseIf iTipo_UC_Baixa = 125 And dA2_Baixa < 69 Then
                     dTX_Depre = IIf((rs1.Fields("Tx_depre69").Value & "") = "", 0, rs1.Fields("Tx_depre69").Value)
                   End If
 

@@ -151,8 +151,8 @@ Public Class frmLogin
         'fim -------------------------------------------------------------------------------------------------------------
 
         Dim strArquivoVersao As String
-        Dim dblVersaoAtual As Version
-        Dim dblVersaoNova As Version
+        Dim versaoAtual As Version
+        Dim versaoNova As Version
 
         strArquivoVersao = Application.StartupPath & "\version.dat"
 
@@ -160,10 +160,10 @@ Public Class frmLogin
             IO.File.WriteAllText(strArquivoVersao, Application.ProductVersion)
         End If
 
-        dblVersaoAtual = New Version(IO.File.ReadAllText(strArquivoVersao))
-        dblVersaoNova = New Version(Application.ProductVersion)
+        versaoAtual = New Version(IO.File.ReadAllText(strArquivoVersao))
+        versaoNova = New Version(Application.ProductVersion)
 
-        If dblVersaoNova > dblVersaoAtual Then
+        If versaoNova > versaoAtual Then
             IO.File.WriteAllText(strArquivoVersao, Application.ProductVersion)
             MsgBox("O sistema foi atualizado para a versão " & Application.ProductVersion & ".", MsgBoxStyle.Information)
         End If

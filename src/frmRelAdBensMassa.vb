@@ -151,7 +151,7 @@ Public Class frmRelAdBensMassa
         End If
 
     End Sub
-    Private Sub frmRelBensIndividuais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelAdBensMassa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The default period is the whole active month. For example, February 2024 gives
         ' 01/02/2024 to 29/02/2024, because DaysInMonth accounts for leap years.
         dtpDataInicial.Value = DateSerial(getAnoAtivo, getMesAtivo(), 1)

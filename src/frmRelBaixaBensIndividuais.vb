@@ -118,7 +118,7 @@ Public Class frmRelBaixaBensIndividuais
         End If
     End Sub
 
-    Private Sub frmRelBensIndividuais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelBaixaBensIndividuais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim m, a As String
 
         ' The processing date is read as dd/MM/yyyy, with the month at characters 4-5 and the year

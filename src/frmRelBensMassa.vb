@@ -316,7 +316,7 @@ Public Class frmRelBensMassa
         End If
     End Sub
 
-    Private Sub frmRelBensIndividuais_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelBensMassa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Checking the analytic option here also fires its CheckedChanged handler, which enables
         ' the index checkbox from the start.
         dtpMesAno.Value = getMesAtivo() & "/" & getAnoAtivo()

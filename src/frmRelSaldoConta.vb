@@ -6,16 +6,16 @@ Public Class frmRelSaldoConta
         Dim rst As New ADODB.Recordset
         Dim cryRpt As New ReportDocument
         Dim sql As String = ""
-        Dim tamMae As Integer = 0
+        Dim tamMascara As Integer = 0
 
 
 
         Try
             ' The mask length is counted without asterisks. If reading the setting fails, 14 is
             ' used.
-            tamMae = Replace(getConfig("empresa.mascara_conta"), "*", "").Length
+            tamMascara = Replace(getConfig("empresa.mascara_conta"), "*", "").Length
         Catch ex As Exception
-            tamMae = 14
+            tamMascara = 14
         End Try
 
         ' The form is disabled while the query runs so print cannot be triggered again.
@@ -28,7 +28,7 @@ Public Class frmRelSaldoConta
             ' The period key is yyyy followed by MM, taken from the picker's "MM/yyyy" text. The
             ' subquery keeps only each account's highest aut up to that period, so each account's
             ' latest entry is reported, and only when its saldocz is positive.
-            sql = "SELECT conta, saldocz, tipoconta, " & tamMae & " as tamanho_mascara, ano, mes, dia, aut, debncz, trim(plano_contas.descricao) as descricao " & _
+            sql = "SELECT conta, saldocz, tipoconta, " & tamMascara & " as tamanho_mascara, ano, mes, dia, aut, debncz, trim(plano_contas.descricao) as descricao " & _
                 " FROM razao " & _
                 " left join plano_contas on (razao.conta like concat(left(plano_contas.id, 9),'%')) " & _
                     " WHERE concat(ano, mes) <= '" & Microsoft.VisualBasic.Right(dtpMesAno.Text, 4) & Microsoft.VisualBasic.Left(dtpMesAno.Text, 2) & "' and saldocz > 0 " & _

@@ -65,7 +65,7 @@ Public Class frmRelTransfBensMassa
         End If
     End Sub
 
-    Private Sub frmRelSaldoConta_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRelTransfBensMassa_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Opens on the open period rather than today's date.
         dtpMesAno.Value = getMesAtivo() & "/" & getAnoAtivo()
     End Sub
