@@ -46,7 +46,7 @@ Public Class frmExportacaoExcelImob
           sSql = "SHOW COLUMNS FROM imob"
         End If
 
-        If consultar(sSql, rs) Then
+        If Consultar(sSql, rs) Then
           While rs.EOF = False
             ' Row 0 holds the headers, so data rows are written at iLinha + 1.
             exWorksheet.Cells(0, iColuna).Value = rs.Fields("Field").Value
@@ -113,7 +113,7 @@ Public Class frmExportacaoExcelImob
         sSql = sSql & " ORDER BY conta, odi, id_tipo_uc"
 
         ' Executa Consulta
-        If consultar(sSql, rs) Then
+        If Consultar(sSql, rs) Then
           ' Testa o Tipo de Dado
           While rs.EOF = False
 
@@ -149,7 +149,7 @@ Public Class frmExportacaoExcelImob
                 ' taxa_depreciacao in the field order.
                 Dim ssql1 As String = "SELECT tx_depre, tx_depre69 FROM cad_tipo_uc WHERE id_tipo_uc = " & iTipoUC
 
-                If consultar(ssql1, rs1) AndAlso Not rs1.EOF Then
+                If Consultar(ssql1, rs1) AndAlso Not rs1.EOF Then
                   dTX_Depre = IIf((rs1.Fields("tx_depre").Value & "") = "", 0, rs1.Fields("tx_depre").Value)
                   ' tx_depre is the default. The listed type combinations switch to Tx_depre69,
                   ' and an empty value counts as 0.

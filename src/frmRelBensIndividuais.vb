@@ -148,7 +148,7 @@ Public Class frmRelBensIndividuais
                     If getConfig("data_processamento").Length > 0 Then
                         cryRpt.SetParameterValue("pDescricao", dtpMesAno.Text)
                     Else
-                        cryRpt.SetParameterValue("pDescricao", Format((Now), "MM/yyyy"))
+                        cryRpt.SetParameterValue("pDescricao", Format(Now, "MM/yyyy"))
                     End If
                 End If
                 cryRpt.SetParameterValue("pIndice", chkIndice.Checked)

@@ -52,7 +52,7 @@ Public Class frmRelSaldoConta
 
 
                 Else
-                    MsgBox("Nenhum resultado encontrado ", 64, "Atenção")
+                    MsgBox("Nenhum resultado encontrado ", MsgBoxStyle.Information, "Atenção")
 
                 End If
             End If

@@ -71,14 +71,14 @@ Public Class frmRelTotDepre
                     & " AND ib.quantidade <> ib.quantb " _
                     & "AND ib.valor_imob = ib.depreciacao " _
                     & "ORDER BY ib.conta, ib.id_tipo_uc"
-        If consultar(strSQL, rst) = True Then
+        If Consultar(strSQL, rst) = True Then
             If rst.RecordCount > 0 Then
 
                 objRpt.Load(caminhoRel & "\rel\repUcTotDepre.rpt")
                 objRpt.SetDataSource(rst)
 
                 ' The subreport name must match the one embedded in repUcTotDepre.rpt.
-                objRpt.Subreports.Item("repCabecPadrao.rpt").SetDataSource((getCabecalhoRelatorio("", "")))
+                objRpt.Subreports.Item("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("", ""))
 
                 objRpt.SetParameterValue("pTitulo", "Relatório de Equipamentos Totalmente Depreciados no Mês/Ano")
                 objRpt.SetParameterValue("pLabel", "Tipo: " & vbNewLine & _

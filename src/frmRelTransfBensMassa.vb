@@ -19,14 +19,14 @@ Public Class frmRelTransfBensMassa
         strSQL = strSQL & " WHERE concat(ano_transf, mes_transf) = '" & Strings.Right(dtpMesAno.Text, 4) & Strings.Left(dtpMesAno.Text, 2) & "'"
         strSQL = strSQL & " ORDER BY sequencia_transf, ordem_transf"
 
-        If consultar(strSQL, rst) = True Then
+        If Consultar(strSQL, rst) = True Then
             If rst.RecordCount > 0 Then
 
                 objRpt.Load(caminhoRel & "\rel\repTransfBensMassa.rpt")
                 objRpt.SetDataSource(rst)
 
                 ' The subreport name must match the one embedded in repTransfBensMassa.rpt.
-                objRpt.Subreports.Item("repCabecPadrao.rpt").SetDataSource((getCabecalhoRelatorio("", "")))
+                objRpt.Subreports.Item("repCabecPadrao.rpt").SetDataSource(getCabecalhoRelatorio("", ""))
 
                 objRpt.SetParameterValue("pTitulo", "Relatório de Transferências de Bens de Massa")
                 objRpt.SetParameterValue("pLabel", "Mês/Ano: ")
