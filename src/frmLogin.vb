@@ -43,14 +43,11 @@ Public Class frmLogin
 
         Dim strCommand As String = Command()
 
-        Dim Rst_ As ADODB.Recordset
-
         If Strings.Left(strCommand, 3) = "/u:" Then
             Dim strSQL As String = ""
 
             Dim rstPesquisaUsuario As New ADODB.Recordset
             Dim rstBuscaSenha As New ADODB.Recordset
-            Dim rstSistema As New ADODB.Recordset
 
             'Pegar o usuario e senha
             'fazer uma busca pelo login e senha
@@ -59,10 +56,8 @@ Public Class frmLogin
 
             Dim LoginUsuario As String = ""
             Dim SenhaUsuario As String = ""
-            Dim Sistema As String = ""
             Dim posUsuario As Integer = 0
             Dim posUsuario2 As Integer = 0
-            Dim posSenha As Integer = 0
 
             posUsuario = strCommand.IndexOf("/u:")
             posUsuario2 = strCommand.IndexOf("/s:")
@@ -185,7 +180,6 @@ Public Class frmLogin
 
         Dim rstPesquisaUsuario As New ADODB.Recordset
         Dim rstBuscaSenha As New ADODB.Recordset
-        Dim rstBuscaSistema As New ADODB.Recordset
 
         Dim Sistema As String = ""
         Dim rstSistema As New ADODB.Recordset

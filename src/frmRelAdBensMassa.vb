@@ -4,14 +4,8 @@ Public Class frmRelAdBensMassa
         Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim indiceC As Integer
         Dim tamMascara As Integer
-        Dim RecSet, Rec As New ADODB.Recordset
-        Dim sql, dataIni, dataFin, Mascara As String
-        Dim where As String = ""
-        Dim desc As String = ""
-        Dim quebraPag As String = ""
-
-        dataIni = "" : dataFin = ""
-        Mascara = "" : desc = ""
+        Dim RecSet As New ADODB.Recordset
+        Dim sql As String
 
         indiceC = 0
         tamMascara = 0

@@ -28,15 +28,10 @@ Public Class frmRelBensMassa
         Dim arquivo As String
         Dim oRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dim ind_correc, tamanho_mascara As Integer
-        Dim rc, rcpatrimonio As Recordset
-        Dim odi, uar As String
+        Dim rc As Recordset
         Dim SQL As String = ""
 
         rc = New Recordset
-        rcpatrimonio = New Recordset
-
-        odi = ""
-        uar = ""
 
         ind_correc = 1
         tamanho_mascara = 0

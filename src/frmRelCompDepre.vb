@@ -6,14 +6,9 @@ Public Class frmRelCompDepre
 
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
         Dim cryRpt As New ReportDocument
-        Dim pos_ini As Integer
-        Dim pos_fim As Integer
         Dim tamanho As Integer
         Dim strSQL As String = ""
         Dim rs As New Recordset
-        Dim rs2 As New Recordset
-        pos_ini = 0
-        pos_fim = 0
         tamanho = 0
 
         Try

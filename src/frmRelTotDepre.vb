@@ -13,7 +13,7 @@ Public Class frmRelTotDepre
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
         Dim objRpt As New ReportDocument
         Dim strSQL, strDescTipoRel As String
-        Dim rstCabec, rst As New ADODB.Recordset
+        Dim rst As New ADODB.Recordset
         Dim intIndCorrigirDePara As Integer = 0
         Dim intTipRel As Integer = 0
 

@@ -4,10 +4,9 @@ Public Class frmRelTransfBensMassa
 
     Private Sub btImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImprimir.Click
         Dim objRpt As New ReportDocument
-        Dim strSQL, strDescTipoRel As String
-        Dim rstCabec, rst As New ADODB.Recordset
+        Dim strSQL As String
+        Dim rst As New ADODB.Recordset
 
-        strDescTipoRel = ""
         ' Re-enabled on both the found and not found paths below.
         Me.Enabled = False
         frmAguarde.Show(Me)
